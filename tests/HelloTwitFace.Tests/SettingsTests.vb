@@ -3,9 +3,11 @@ Public Class SettingsTests
     Const Welcome As String = "It looks like this is the first time you've used HelloTwitFace.  I'll take you to the settings tab so that you can set things up!"
     Const UpdatePrompt As String = "It looks like HelloTwitFace is a little out of date.  Start AppToDate to update HelloTwitFace?"
 
-    Function Installed(ByVal version As String) As String
-        Return "<application><name>HelloTwitFace</name><version>" & version & "</version><site/><versionfile>http://appnews.example/htfatd.xml</versionfile></application>"
-    End Function
+    ''' <summary>First-run settings, with the given version installed; the served version is 2.1.</summary>
+    Sub FirstRun(ByVal installedVersion As String, ByVal body As Action)
+        WithFile(InstalledVersionFile, "<application><name>HelloTwitFace</name><version>" & installedVersion & "</version><site/><versionfile>http://appnews.example/htfatd.xml</versionfile></application>",
+                 Sub() WithSettings("new", "new", "FALSE", 1, body))
+    End Sub
 
     <Fact>
     Public Sub StartReadsTheSettingsAndQuitCloses()
@@ -26,23 +28,20 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub FirstRunSelectsSettingsAndYesToANewerVersionStartsAppToDate()
-        WithFile(InstalledVersionFile, Installed("2.0"),
-                 Sub() WithSettings("new", "new", "FALSE", 1,
-                     Sub()
-                         Dim texts As List(Of String) = Nothing
-                         Dim selected As Integer
-                         Dim output As String = Printed(Sub() texts = Answering(DialogResult.Yes, Sub() WithForm(Sub(form) selected = form.TweetTab.SelectedIndex)))
-                         Assert.Equal({Welcome, UpdatePrompt}, texts)
-                         Assert.Equal(3, selected)
-                         Assert.Contains("AppToDate was started", output)
-                     End Sub))
+        FirstRun("2.0",
+                 Sub()
+                     Dim texts As List(Of String) = Nothing
+                     Dim selected As Integer
+                     Dim output As String = Printed(Sub() texts = Answering(DialogResult.Yes, Sub() WithForm(Sub(form) selected = form.TweetTab.SelectedIndex)))
+                     Assert.Equal({Welcome, UpdatePrompt}, texts)
+                     Assert.Equal(3, selected)
+                     Assert.Contains("AppToDate was started", output)
+                 End Sub)
     End Sub
 
     <Fact>
     Public Sub UpdateCheckWithTheSameVersionAsksNothing()
-        WithFile(InstalledVersionFile, Installed("2.1"),
-                 Sub() WithSettings("new", "new", "FALSE", 1,
-                     Sub() Assert.Equal({Welcome}, Answering(DialogResult.Yes, Sub() WithForm(Sub(form) Return)))))
+        FirstRun("2.1", Sub() Assert.Equal({Welcome}, Answering(DialogResult.Yes, Sub() WithForm(Sub(form) Return))))
     End Sub
 
     <Fact>
