@@ -387,26 +387,30 @@ Public Class HelloTwitFace
         Dim appNode As XmlNode
         Dim xmlSettingsList As XmlNodeList
         Dim xmlSettingsDocument As New XmlDocument
-        Dim CurrentVersion As String = ""
+        Dim CurrentVersion As New Version
         Dim SercerSettingsFile As String = ""
-        Dim ServerVersion As String = ""
+        Dim ServerVersion As New Version
         ' Child 1 holds the installed version and child 3 the location of the server's version
         ' file.
-        xmlSettingsDocument.Load("\Application Data\AppToDate\htfatd.xml")
-        xmlSettingsList = xmlSettingsDocument.SelectNodes("/application")
-        For Each appNode In xmlSettingsList
-            CurrentVersion = appNode.ChildNodes.Item(1).InnerText
-            SercerSettingsFile = appNode.ChildNodes.Item(3).InnerText
-        Next
-        ' If no application node was found above, this loads an empty location.
-        xmlSettingsDocument.Load(SercerSettingsFile)
-        xmlSettingsList = xmlSettingsDocument.SelectNodes("/application")
-        For Each appNode In xmlSettingsList
-            ServerVersion = appNode.ChildNodes.Item(1).InnerText
-        Next
+        Try
+            xmlSettingsDocument.Load("\Application Data\AppToDate\htfatd.xml")
+            xmlSettingsList = xmlSettingsDocument.SelectNodes("/application")
+            For Each appNode In xmlSettingsList
+                CurrentVersion = New Version(appNode.ChildNodes.Item(1).InnerText)
+                SercerSettingsFile = appNode.ChildNodes.Item(3).InnerText
+            Next
+            ' If no application node was found above, this loads an empty location and throws.
+            xmlSettingsDocument.Load(SercerSettingsFile)
+            xmlSettingsList = xmlSettingsDocument.SelectNodes("/application")
+            For Each appNode In xmlSettingsList
+                ServerVersion = New Version(appNode.ChildNodes.Item(1).InnerText)
+            Next
+        Catch objError As Exception
+            ' With no network, or a missing or unreadable file, the check is skipped.
+            Exit Sub
+        End Try
 
-        ' Versions compare as strings, character by character, so "1.9" counts as newer than
-        ' "1.10".
+        ' Versions compare part by part as numbers, so "1.10" counts as newer than "1.9".
         If ServerVersion > CurrentVersion Then
             Dim result As Windows.Forms.DialogResult
             result = MessageBox.Show("It looks like HelloTwitFace is a little out of date.  Start AppToDate to update HelloTwitFace?", "Update", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)

@@ -4,8 +4,8 @@ Public Class SettingsTests
     Const UpdatePrompt As String = "It looks like HelloTwitFace is a little out of date.  Start AppToDate to update HelloTwitFace?"
 
     ''' <summary>First-run settings, with the given version installed; the served version is 2.1.</summary>
-    Sub FirstRun(ByVal installedVersion As String, ByVal body As Action)
-        WithFile(InstalledVersionFile, "<application><name>HelloTwitFace</name><version>" & installedVersion & "</version><site/><versionfile>http://appnews.example/htfatd.xml</versionfile></application>",
+    Sub FirstRun(ByVal installedVersion As String, ByVal body As Action, Optional ByVal versionFile As String = "http://appnews.example/htfatd.xml")
+        WithFile(InstalledVersionFile, "<application><name>HelloTwitFace</name><version>" & installedVersion & "</version><site/><versionfile>" & versionFile & "</versionfile></application>",
                  Sub() WithSettings("new", "new", "FALSE", 1, body))
     End Sub
 
@@ -40,8 +40,10 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub UpdateCheckWithTheSameVersionAsksNothing()
+    Public Sub UpdateCheckWithTheSameVersionOrNoServerFileAsksNothing()
         FirstRun("2.1", Sub() Assert.Equal({Welcome}, Answering(DialogResult.Yes, Sub() WithForm(Sub(form) Return))))
+        FirstRun("2.0", Sub() Assert.Equal({Welcome}, Answering(DialogResult.Yes, Sub() WithForm(Sub(form) Assert.Equal(3, form.TweetTab.SelectedIndex)))),
+                 "http://appnews.example/missing.xml")
     End Sub
 
     <Fact>
