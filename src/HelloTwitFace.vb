@@ -47,8 +47,7 @@ Public Class HelloTwitFace
     End Structure
 
     ''' <summary>
-    ''' Always returns 20 slots. Slots past the last status keep default values (Nothing strings,
-    ''' False), and HtmlEncode turns those into empty text.
+    ''' Returns one slot for each status read, at most 20.
     ''' </summary>
     Public Function PublicTimeline() As Array
         Dim TweetIndex As Integer = 0
@@ -89,6 +88,7 @@ Public Class HelloTwitFace
         Catch objError As Exception
             MessageBox.Show("There was an error")
         End Try
+        ReDim Preserve Tweets(TweetIndex - 1)
         Return Tweets
     End Function
 

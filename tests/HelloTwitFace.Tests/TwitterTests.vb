@@ -11,7 +11,7 @@ Public Class TwitterTests
         Dim form As New HelloTwitFace()
         form.TwitterUserName.Text = "alice"
         Dim tweets() As HelloTwitFace.Tweet = form.PublicTimeline()
-        Assert.Equal(20, tweets.Length)
+        Assert.Equal(4, tweets.Length)
         Assert.Equal("Tue Mar 03 09:15:00 +0000 2009", tweets(0).Created)
         Assert.Equal("1003", tweets(0).TweetID)
         Assert.Equal("web", tweets(0).Source)
@@ -21,8 +21,6 @@ Public Class TwitterTests
         Assert.Equal("bob", tweets(0).User.ScreenName)
         Assert.Equal("http://example.com/bob", tweets(0).User.URL)
         Assert.Equal("@bob see http://example.com/photo", tweets(3).Text)
-        Assert.Null(tweets(4).Text)
-        Assert.Null(tweets(19).User.ScreenName)
         form.Dispose()
     End Sub
 
@@ -38,7 +36,7 @@ Public Class TwitterTests
                      Assert.Equal("carol", tweets(0).User.ScreenName)
                      form.TwitterUserName.Text = "nobody"
                      Assert.Equal({"There was an error"}, Answering(DialogResult.OK, Sub() tweets = form.PublicTimeline()))
-                     Assert.Null(tweets(0).Text)
+                     Assert.Empty(tweets)
                      form.Dispose()
                  End Sub)
     End Sub
