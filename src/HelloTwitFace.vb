@@ -127,7 +127,7 @@ Public Class HelloTwitFace
                     rowclass = "one"
                 End If
                 strHTMLNoObnoxious = strHTMLNoObnoxious + "<P class=" & """" &
-                rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/""</A>" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/""</A>" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
+                rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
             Else
                 If rowclass = "one" Then
                     rowclass = "two"
@@ -135,7 +135,7 @@ Public Class HelloTwitFace
                     rowclass = "two"
                     rowclass = "one"
                 End If
-                strHTMLFooterD = strHTMLFooterD + "<P class=" & """" & rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/""</A>" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/""</A>" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
+                strHTMLFooterD = strHTMLFooterD + "<P class=" & """" & rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
 
             End If
         Next currentTweet
@@ -325,9 +325,9 @@ Public Class HelloTwitFace
 
         'setup interface stuff
         If txtDeScobleize.Text = "new" Then
-            DeScobleizeTab.Hide()
+            TwitterTabs.TabPages.Remove(DeScobleizeTab)
         Else
-            DeScobleizeTab.Show()
+            If Not TwitterTabs.TabPages.Contains(DeScobleizeTab) Then TwitterTabs.TabPages.Add(DeScobleizeTab)
             DeScobleizeTab.Text = "De-" & txtDeScobleize.Text & "'d"
         End If
         If NumericUpDown1.Value <> 0 Then
@@ -379,6 +379,7 @@ Public Class HelloTwitFace
         Dim myProcess As New System.Diagnostics.Process()
         myProcess.StartInfo.FileName = "\windows\apptodate.exe"
         myProcess.Start()
+        myProcess.Dispose()
     End Sub
 
     'checks to see if app is up to date
