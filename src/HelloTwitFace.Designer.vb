@@ -50,7 +50,7 @@ Partial Class HelloTwitFace
         Me.TwitterTab = New System.Windows.Forms.TabPage
         Me.TwitterTabs = New System.Windows.Forms.TabControl
         Me.TweetsTab = New System.Windows.Forms.TabPage
-        Me.TweetsBrower = New System.Windows.Forms.WebBrowser
+        Me.TweetsBrowser = New System.Windows.Forms.WebBrowser
         Me.DeScobleizeTab = New System.Windows.Forms.TabPage
         Me.DeScobelizerBrowser = New System.Windows.Forms.WebBrowser
         Me.HelloTxtTab = New System.Windows.Forms.TabPage
@@ -296,19 +296,19 @@ Partial Class HelloTwitFace
         '
         'TweetsTab
         '
-        Me.TweetsTab.Controls.Add(Me.TweetsBrower)
+        Me.TweetsTab.Controls.Add(Me.TweetsBrowser)
         Me.TweetsTab.Location = New System.Drawing.Point(0, 0)
         Me.TweetsTab.Name = "TweetsTab"
         Me.TweetsTab.Size = New System.Drawing.Size(240, 219)
         Me.TweetsTab.Text = "Tweets"
         '
-        'TweetsBrower
+        'TweetsBrowser
         '
-        Me.TweetsBrower.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TweetsBrower.Location = New System.Drawing.Point(0, 0)
-        Me.TweetsBrower.Name = "TweetsBrower"
-        Me.TweetsBrower.Size = New System.Drawing.Size(240, 219)
-        Me.TweetsBrower.Url = New System.Uri("http://m.twitter.com")
+        Me.TweetsBrowser.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TweetsBrowser.Location = New System.Drawing.Point(0, 0)
+        Me.TweetsBrowser.Name = "TweetsBrowser"
+        Me.TweetsBrowser.Size = New System.Drawing.Size(240, 219)
+        Me.TweetsBrowser.Url = New System.Uri("http://m.twitter.com")
         '
         'DeScobleizeTab
         '
@@ -400,7 +400,7 @@ Partial Class HelloTwitFace
     Friend WithEvents TwitterTab As System.Windows.Forms.TabPage
     Friend WithEvents TwitterTabs As System.Windows.Forms.TabControl
     Friend WithEvents TweetsTab As System.Windows.Forms.TabPage
-    Friend WithEvents TweetsBrower As System.Windows.Forms.WebBrowser
+    Friend WithEvents TweetsBrowser As System.Windows.Forms.WebBrowser
     Friend WithEvents DeScobleizeTab As System.Windows.Forms.TabPage
     Friend WithEvents DeScobelizerBrowser As System.Windows.Forms.WebBrowser
     Friend WithEvents HelloTxtTab As System.Windows.Forms.TabPage

@@ -12,7 +12,7 @@ Public Class HelloTwitFace
     Private Sub RefreshAll()
         WebBrowser1.Refresh()
         If UseTwitterMobileChkBx.Checked Then
-            TweetsBrower.Navigate(TwitterUrl)
+            TweetsBrowser.Navigate(TwitterUrl)
         Else
             PopulateTwitterTab()
         End If
@@ -141,7 +141,7 @@ Public Class HelloTwitFace
         Next currentTweet
 
 
-        TweetsBrower.DocumentText = strHTMLFooterD
+        TweetsBrowser.DocumentText = strHTMLFooterD
         DeScobelizerBrowser.DocumentText = strHTMLNoObnoxious
         ' The tab title shows how many of that person's tweets were in the fetch, e.g. "De-bob
         ' (3)".
@@ -189,7 +189,7 @@ Public Class HelloTwitFace
                 WebBrowser1.GoBack()
             Case 1
                 If UseTwitterMobileChkBx.Checked Then
-                    TweetsBrower.GoBack()
+                    TweetsBrowser.GoBack()
                 Else
                     ' In feed mode there is no page history, so Back rebuilds the tab.
                     PopulateTwitterTab()
@@ -207,7 +207,7 @@ Public Class HelloTwitFace
                 WebBrowser1.Navigate(HelloTxtURL)
             Case 1
                 If UseTwitterMobileChkBx.Checked = True Then
-                    TweetsBrower.Navigate(TwitterUrl)
+                    TweetsBrowser.Navigate(TwitterUrl)
                 Else
                     PopulateTwitterTab()
                 End If
@@ -275,7 +275,7 @@ Public Class HelloTwitFace
             If UseTwitterMobileChkBx.Checked = False Then
                 ' Stops the designer's load of the mobile twitter page before feed HTML replaces
                 ' it.
-                TweetsBrower.Stop()
+                TweetsBrowser.Stop()
                 DeScobleizeTab.Text = "De-" & txtDeScobleize.Text & "'d"
                 PopulateTwitterTab()
             End If
@@ -352,7 +352,7 @@ Public Class HelloTwitFace
                 ' Gives keyboard focus to the browser of whichever inner twitter tab is showing.
                 Select Case TwitterTabs.SelectedIndex
                     Case 0
-                        TweetsBrower.Focus()
+                        TweetsBrowser.Focus()
                     Case 1
                         DeScobelizerBrowser.Focus()
                 End Select
@@ -366,7 +366,7 @@ Public Class HelloTwitFace
     Private Sub TwitterTabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TwitterTabs.SelectedIndexChanged
         Select Case TwitterTabs.SelectedIndex
             Case 0
-                TweetsBrower.Focus()
+                TweetsBrowser.Focus()
             Case 1
                 DeScobelizerBrowser.Focus()
         End Select
@@ -389,7 +389,7 @@ Public Class HelloTwitFace
         Dim xmlSettingsList As XmlNodeList
         Dim xmlSettingsDocument As New XmlDocument
         Dim CurrentVersion As New Version
-        Dim SercerSettingsFile As String = ""
+        Dim ServerSettingsFile As String = ""
         Dim ServerVersion As New Version
         ' Child 1 holds the installed version and child 3 the location of the server's version
         ' file.
@@ -398,10 +398,10 @@ Public Class HelloTwitFace
             xmlSettingsList = xmlSettingsDocument.SelectNodes("/application")
             For Each appNode In xmlSettingsList
                 CurrentVersion = New Version(appNode.ChildNodes.Item(1).InnerText)
-                SercerSettingsFile = appNode.ChildNodes.Item(3).InnerText
+                ServerSettingsFile = appNode.ChildNodes.Item(3).InnerText
             Next
             ' If no application node was found above, this loads an empty location and throws.
-            xmlSettingsDocument.Load(SercerSettingsFile)
+            xmlSettingsDocument.Load(ServerSettingsFile)
             xmlSettingsList = xmlSettingsDocument.SelectNodes("/application")
             For Each appNode In xmlSettingsList
                 ServerVersion = New Version(appNode.ChildNodes.Item(1).InnerText)
