@@ -104,7 +104,6 @@ Public Class HelloTwitFace
         Dim strHTMLNoObnoxious As String
         Dim rowcount As Integer = 0
         Dim rowclass As String = "one"
-        Dim lastrowclass As String = "one"
 
         strHTMLHeaderD = "<html><head><style type='text/css'>body {   font-family:Helvetica,sans-serif;   font-size:10px;   margin:0;   padding:0;  } p.one { background-color:#9ae4e8 } p.two { background-color:#FFFFFF } a.name {	background-color:#FFE8A8;	text-align: right	}a.time {	text-align: right	}a.status {	text-align: left	}img.prof {vertical-align:text-top;    float:left;    clear:left;    margin: 4px;    border:0	}</style></head><body>"
 
@@ -114,16 +113,14 @@ Public Class HelloTwitFace
 
         ' Each rebuild fetches the timeline again over the network.
         For Each currentTweet In PublicTimeline()
-            tweetText = ""
             tweetText = FormatString(currentTweet.Text)
             If currentTweet.User.ScreenName = txtDeScobleize.Text Then
                 rowcount = rowcount + 1
-                ' Toggles between "one" and "two". The Else branch ends on "one". The value is
-                ' shared by both pages, so it flips once per tweet overall.
+                ' Toggles between "one" and "two". The value is shared by both pages, so it flips
+                ' once per tweet overall.
                 If rowclass = "one" Then
                     rowclass = "two"
                 Else
-                    rowclass = "two"
                     rowclass = "one"
                 End If
                 strHTMLNoObnoxious = strHTMLNoObnoxious + "<P class=" & """" &
@@ -132,7 +129,6 @@ Public Class HelloTwitFace
                 If rowclass = "one" Then
                     rowclass = "two"
                 Else
-                    rowclass = "two"
                     rowclass = "one"
                 End If
                 strHTMLFooterD = strHTMLFooterD + "<P class=" & """" & rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
