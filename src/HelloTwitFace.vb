@@ -99,17 +99,17 @@ Public Class HelloTwitFace
     Private Sub PopulateTwitterTab()
         Dim currentTweet As Tweet
         Dim tweetText As String
-        Dim strHTMLHeaderD As String
-        Dim strHTMLFooterD As String
-        Dim strHTMLNoObnoxious As String
+        Dim strHTMLHeader As String
+        Dim strHTMLTweets As String
+        Dim strHTMLDeScobleize As String
         Dim rowcount As Integer = 0
         Dim rowclass As String = "one"
 
-        strHTMLHeaderD = "<html><head><style type='text/css'>body {   font-family:Helvetica,sans-serif;   font-size:10px;   margin:0;   padding:0;  } p.one { background-color:#9ae4e8 } p.two { background-color:#FFFFFF } a.name {	background-color:#FFE8A8;	text-align: right	}a.time {	text-align: right	}a.status {	text-align: left	}img.prof {vertical-align:text-top;    float:left;    clear:left;    margin: 4px;    border:0	}</style></head><body>"
+        strHTMLHeader = "<html><head><style type='text/css'>body {   font-family:Helvetica,sans-serif;   font-size:10px;   margin:0;   padding:0;  } p.one { background-color:#9ae4e8 } p.two { background-color:#FFFFFF } a.name {	background-color:#FFE8A8;	text-align: right	}a.time {	text-align: right	}a.status {	text-align: left	}img.prof {vertical-align:text-top;    float:left;    clear:left;    margin: 4px;    border:0	}</style></head><body>"
 
         ' Both pages start with the same header and style block.
-        strHTMLFooterD = strHTMLHeaderD
-        strHTMLNoObnoxious = strHTMLHeaderD
+        strHTMLTweets = strHTMLHeader
+        strHTMLDeScobleize = strHTMLHeader
 
         ' Each rebuild fetches the timeline again over the network.
         For Each currentTweet In PublicTimeline()
@@ -123,7 +123,7 @@ Public Class HelloTwitFace
                 Else
                     rowclass = "one"
                 End If
-                strHTMLNoObnoxious = strHTMLNoObnoxious + "<P class=" & """" &
+                strHTMLDeScobleize = strHTMLDeScobleize + "<P class=" & """" &
                 rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
             Else
                 If rowclass = "one" Then
@@ -131,14 +131,14 @@ Public Class HelloTwitFace
                 Else
                     rowclass = "one"
                 End If
-                strHTMLFooterD = strHTMLFooterD + "<P class=" & """" & rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
+                strHTMLTweets = strHTMLTweets + "<P class=" & """" & rowclass & """" & " style=""height:60px""><img class=""prof"" src=" & """" & HtmlEncode(currentTweet.User.ImageURL) & """" & "> <a class=""status""><a class=""name"" href=""http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.ScreenName) & "</a>" & "::" & tweetText & "</a><BR>From::" & "<a class=""name"" href=" & """http://twitter.com/" & HtmlEncode(currentTweet.User.ScreenName) & "/"">" & HtmlEncode(currentTweet.User.Name) & "</a> at <a class=""time"">" & HtmlEncode(currentTweet.Created) & "</a></P>"
 
             End If
         Next currentTweet
 
 
-        TweetsBrowser.DocumentText = strHTMLFooterD
-        DeScobelizerBrowser.DocumentText = strHTMLNoObnoxious
+        TweetsBrowser.DocumentText = strHTMLTweets
+        DeScobelizerBrowser.DocumentText = strHTMLDeScobleize
         ' The tab title shows how many of that person's tweets were in the fetch, e.g. "De-bob
         ' (3)".
         DeScobleizeTab.Text = "De-" & txtDeScobleize.Text & " (" & rowcount & ")"
